@@ -10,6 +10,41 @@ Imports System.Web.Services.Protocols
 Imports System.Xml.Serialization
 
 
+<WebServiceBinding([Namespace]:="http://tempuri.org/")>  _
+Public Class TickerService
+    Inherits SoapHttpClientProtocol
+    
+    Public Event GetTickerDataCompleted As GetTickerDataCompletedEventHandler
+    
+    Public Event SetTickerDataCompleted As SetTickerDataCompletedEventHandler
+    
+    <SoapDocumentMethod()>  _
+    Public Function GetTickerData() As DataSet
+        Return CType(Me.Invoke("GetTickerData", New Object(-1) {})(0),DataSet)
+    End Function
+    
+    Public Sub GetTickerDataAsync(ByVal userState As Object)
+        Me.InvokeAsync("GetTickerData", New Object(-1) {}, AddressOf Me.OnGetTickerDataCompleted, userState)
+    End Sub
+    
+    Private Sub OnGetTickerDataCompleted(ByVal e As InvokeCompletedEventArgs)
+        RaiseEvent GetTickerDataCompleted(Me, New GetTickerDataCompletedEventArgs(e.Results, e.Error, e.Cancelled, e.UserState))
+    End Sub
+    
+    <SoapDocumentMethod()>  _
+    Public Sub SetTickerData(ByVal data As DataSet)
+        Me.Invoke("SetTickerData", New Object() {data})
+    End Sub
+    
+    Public Sub SetTickerDataAsync(ByVal data As DataSet, ByVal userState As Object)
+        Me.InvokeAsync("SetTickerData", New Object() {data}, AddressOf Me.OnSetTickerDataCompleted, userState)
+    End Sub
+    
+    Private Sub OnSetTickerDataCompleted(ByVal e As InvokeCompletedEventArgs)
+        RaiseEvent SetTickerDataCompleted(Me, New AsyncCompletedEventArgs(e.Error, e.Cancelled, e.UserState))
+    End Sub
+End Class
+
 ''' <summary>
 ''' Saving returns no data, so the base event arguments are enough here.
 ''' </summary>
